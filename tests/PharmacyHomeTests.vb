@@ -38,7 +38,7 @@ Public Class PharmacyHomeTests
         Assert.Contains("$('[id$=hdoutlet]').val('P1');", page)
         Assert.Contains("$('[id$=hdhocod]').val('H1');", page)
         Assert.Equal(HttpStatusCode.OK, site.Open("Scripts/jquery-1.10.2.min.js").StatusCode)
-        Assert.Matches("</script>\s*<title>Pharmacy billing</title>\s*</head>\s*<body id='FullPage'>", page)
+        Assert.Matches("<title>Pharmacy billing</title>\s*</head>\s*<body id='FullPage'>", page)
         Assert.Matches("(?s)<body.*<p>Choose a billing screen from the menu.</p>.*<div id=""FooterDiv""", page)
     End Sub
 

@@ -230,7 +230,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode>
-        Private Function __BuildControl__control3() As ListItem
+        Private Function __BuildControlSelectItem() As ListItem
             Dim item As New ListItem()
             item.Value = "0"
             item.Text = "--Select--"
@@ -238,8 +238,8 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode>
-        Private Sub __BuildControl__control2(__ctrl As ListItemCollection)
-            Dim item As ListItem = __BuildControl__control3()
+        Private Sub __BuildControlDdlHospitalItems(__ctrl As ListItemCollection)
+            Dim item As ListItem = __BuildControlSelectItem()
             __ctrl.Add(item)
         End Sub
 
@@ -256,7 +256,7 @@ Namespace ASP
             ctrl.Width = New Unit(100.0R, UnitType.Percentage)
             ' "--Select--" with value "0" is always the first item, and items added later come
             ' after it.
-            __BuildControl__control2(ctrl.Items)
+            __BuildControlDdlHospitalItems(ctrl.Items)
             Return ctrl
         End Function
 
@@ -397,13 +397,13 @@ Namespace ASP
             ' Session("UserRealName") must be present, because ToString() on a missing value
             ' throws while the page renders. When it is blank or only spaces, UserName is shown
             ' instead. ProperCase turns "WARD NURSE" into "Ward Nurse".
-            __w.Write(StrConv(CStr(IIf(Me.Session("UserRealName").ToString().Trim().Length > 0, Me.Session("UserRealName"), Me.Session("UserName"))), VbStrConv.ProperCase, 0))
+            __w.Write(StrConv(CStr(IIf(Me.Session("UserRealName").ToString().Trim().Length > 0, Me.Session("UserRealName"), Me.Session("UserName"))), VbStrConv.ProperCase))
             __w.Write("</span><br/>" & vbCrLf & "                <span class=""TextNormal"">")
             ' CStr turns a missing Designation into an empty string, so the line renders blank.
-            __w.Write(StrConv(CStr(Me.Session("Designation")), VbStrConv.ProperCase, 0))
+            __w.Write(StrConv(CStr(Me.Session("Designation")), VbStrConv.ProperCase))
             Me.WriteUTF8ResourceString(__w, 1914, 527, True)
             ' The same name is written a second time further down the header.
-            __w.Write(StrConv(CStr(IIf(Me.Session("UserRealName").ToString().Trim().Length > 0, Me.Session("UserRealName"), Me.Session("UserName"))), VbStrConv.ProperCase, 0))
+            __w.Write(StrConv(CStr(IIf(Me.Session("UserRealName").ToString().Trim().Length > 0, Me.Session("UserRealName"), Me.Session("UserName"))), VbStrConv.ProperCase))
             __w.Write("</span>            " & vbCrLf & "    </div>" & vbCrLf & "    <div id=""DivServerTime"" style=""right: 13%"">                    " & vbCrLf & "         <span id='spnServerDate' class='ServerDate'>")
             ' The date and time come from the server clock at render time, not from the browser.
             ' The invariant culture keeps English day and month names whatever the server culture
@@ -447,15 +447,15 @@ Namespace ASP
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(ctlMasterhead)
             ' Masterhead is added before the form, so it is Controls(0) and the form is
-            ' Controls(1) in __Render__control1.
+            ' Controls(1) in __RenderMasterPage.
             Dim ctlForm As HtmlForm = __BuildControlform1()
             parser.AddParsedSubObject(ctlForm)
-            ' The page itself renders through __Render__control1, which writes the html, head and
+            ' The page itself renders through __RenderMasterPage, which writes the html, head and
             ' body wrappers around the two children.
-            __ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf __Render__control1))
+            __ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf __RenderMasterPage))
         End Sub
 
-        Private Sub __Render__control1(__w As HtmlTextWriter, parameterContainer As Control)
+        Private Sub __RenderMasterPage(__w As HtmlTextWriter, parameterContainer As Control)
             ' The ranges continue from 4242 + 565 = 4807 and end at 30256 + 14009 = 44265. A range
             ' that stops one character early or late breaks the markup or script around the
             ' written values.
